@@ -13,6 +13,12 @@ Module ICModule
         ' are left out.
         Return DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, "select ctrlcode,ctrldesc from icitemctrl where (iscancel is null or iscancel<=0) order by ctrldesc")
     End Function
+    Public Function GetCategories() As DataTable
+        Return DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, "select catecode,catedesc from ICItemCate where (iscancel is null or iscancel<=0) order by catedesc")
+    End Function
+    Public Function GetBrands() As DataTable
+        Return DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, "select brandcode,branddesc from icitembrands where (iscancel is null or iscancel<=0) order by branddesc")
+    End Function
     Function GetManuf() As DataTable
         ' Same active rule as GetItemCtrls: a null iscancel counts as zero.
         MQuery = "select manufcode,manufdesc from ICItemManuf where isnull(iscancel,0)<=0 order by manufdesc "

@@ -47,6 +47,7 @@ Partial Class icitems
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.cmdExt = New System.Windows.Forms.Button
         Me.cmdRev = New System.Windows.Forms.Button
+        Me.cmdDel = New System.Windows.Forms.Button
         Me.cmdEdt = New System.Windows.Forms.Button
         Me.cmdNew = New System.Windows.Forms.Button
         Me.cmdSav = New System.Windows.Forms.Button
@@ -288,6 +289,7 @@ Partial Class icitems
         Me.Panel1.BackColor = System.Drawing.Color.Lavender
         Me.Panel1.Controls.Add(Me.cmdExt)
         Me.Panel1.Controls.Add(Me.cmdRev)
+        Me.Panel1.Controls.Add(Me.cmdDel)
         Me.Panel1.Controls.Add(Me.cmdEdt)
         Me.Panel1.Controls.Add(Me.cmdNew)
         Me.Panel1.Controls.Add(Me.cmdSav)
@@ -321,6 +323,18 @@ Partial Class icitems
         Me.cmdRev.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.cmdRev.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.cmdRev.UseVisualStyleBackColor = True
+        '
+        'cmdDel
+        '
+        Me.cmdDel.Image = CType(resources.GetObject("cmdDel.Image"), System.Drawing.Image)
+        Me.cmdDel.Location = New System.Drawing.Point(188, 4)
+        Me.cmdDel.Name = "cmdDel"
+        Me.cmdDel.Size = New System.Drawing.Size(44, 35)
+        Me.cmdDel.TabIndex = 5
+        Me.cmdDel.Text = "&Del"
+        Me.cmdDel.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cmdDel.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.cmdDel.UseVisualStyleBackColor = True
         '
         'cmdEdt
         '
@@ -1020,6 +1034,7 @@ Partial Class icitems
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents cmdExt As System.Windows.Forms.Button
     Friend WithEvents cmdRev As System.Windows.Forms.Button
+    Friend WithEvents cmdDel As System.Windows.Forms.Button
     Friend WithEvents cmdEdt As System.Windows.Forms.Button
     Friend WithEvents cmdNew As System.Windows.Forms.Button
     Friend WithEvents cmdSav As System.Windows.Forms.Button

@@ -409,10 +409,12 @@ Public Class icitems
         cmdEdt.Enabled = False
         cmdSav.Enabled = False
         cmdRev.Enabled = False
+        cmdDel.Enabled = False
         cmdExt.Enabled = True
         If AddMode = VariantType.Empty Then
             cmdNew.Enabled = AlowAdd
             cmdEdt.Enabled = AlowEdt And CurRec > 0
+            cmdDel.Enabled = AlowDel And CurRec > 0
             cmdSav.Enabled = False
             cmdRev.Enabled = False
             cmdExt.Enabled = True
@@ -646,7 +648,7 @@ Public Class icitems
     ''' Deletion is allowed only in browse mode, and is refused when any row in the tagged
     ''' transaction table refers to the item.
     ''' </summary>
-    Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         Dim tries As Integer
         Dim Result As Object
         If AddMode = VariantType.Empty Then

@@ -1,0 +1,5 @@
+''' <summary>
+''' Shows an HTML report that its caller puts into WebBrowser1.DocumentText.
+''' </summary>
+Public Class ShowHTMLRpt
+End Class
