@@ -68,13 +68,22 @@ Friend Module TestHelpers
     Function WhileOpen(Of T As Form)(action As Action, handler As Func(Of T, String)) As List(Of String)
         Dim seen As New List(Of String)
         Dim failure As Exception = Nothing
+        Dim waited As New Dictionary(Of Form, Integer)
         Dim ticker As New Timer With {.Interval = 150}
         AddHandler ticker.Tick, Sub()
                                     ticker.Stop()
                                     Try
                                         For Each openForm As T In Application.OpenForms.OfType(Of T)().ToList()
-                                            Dim text As String = If(openForm.Visible, handler(openForm), Nothing)
-                                            If text IsNot Nothing Then seen.Add(text)
+                                            ' Each window is handled once, when it is active (keys reach it) or after 3 s.
+                                            Dim ticks As Integer = If(waited.ContainsKey(openForm), waited(openForm), 0)
+                                            If ticks >= 0 AndAlso openForm.Visible Then
+                                                waited(openForm) = ticks + 1
+                                                If Form.ActiveForm Is openForm OrElse ticks > 20 Then
+                                                    waited(openForm) = -1
+                                                    Dim text As String = handler(openForm)
+                                                    If text IsNot Nothing Then seen.Add(text)
+                                                End If
+                                            End If
                                         Next
                                     Catch ex As Exception
                                         failure = If(failure, ex)
