@@ -401,7 +401,7 @@ Public Class icitems
         End If
     End Sub
     ''' <summary>
-    ''' In browse mode, New needs the add right, and Edit needs the edit right and a loaded record.
+    ''' In browse mode, New needs the add right, and Edit and Delete need their rights and a loaded record.
     ''' In edit mode only Save and Cancel are offered, with Close always available.
     ''' </summary>
     Private Sub ButtRefr()

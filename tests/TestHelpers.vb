@@ -39,8 +39,12 @@ Friend Module TestHelpers
     Sub RunForm(window As icitems, ParamArray steps As Action(Of icitems)())
         Dim failure As Exception = Nothing
         Dim nextStep As Integer = 0
+        Dim waits As Integer = 0
         Dim ticker As New Timer With {.Interval = 250}
         AddHandler ticker.Tick, Sub()
+                                    ' The steps begin once the window is active, so that the keys they send reach it.
+                                    waits += 1
+                                    If nextStep = 0 AndAlso Form.ActiveForm IsNot window AndAlso waits < 12 Then Return
                                     ticker.Stop()
                                     Try
                                         steps(nextStep)(window)
