@@ -123,10 +123,6 @@ Friend Module TestHelpers
         Return target.GetType().GetMethod(name, AnyMember).Invoke(target, Nothing)
     End Function
 
-    Function ReadPrivate(target As Object, name As String) As Object
-        Return target.GetType().GetField(name, AnyMember).GetValue(target)
-    End Function
-
     ''' <summary>Moves the grid to the item's row, as a user's click does.</summary>
     Sub ShowItem(window As icitems, code As Integer)
         Dim row As DataGridViewRow = window.GridFind.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = code)
