@@ -522,7 +522,7 @@ Public Class icitems
             mQuery = mQuery & "(itemcode,itemnumber,iscancel,cancuser,cancdate,entruser,entrdate) "
             mQuery = mQuery & "values(" & Val(itemcode.Text) & ","
             mQuery = mQuery & Val(itemcode.Text) & ","
-            mQuery = mQuery & "0,'',null,'" & sUserId & "','" & Format(Now, "yyyy/MM/dd hh:mm") & "'"
+            mQuery = mQuery & "0,'',null,'" & sUserId & "','" & Format(Now, "yyyy/MM/dd HH:mm") & "'"
             mQuery = mQuery & ")"
             mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
             If Len(Trim(mErrMessage)) > 0 Then
@@ -570,7 +570,7 @@ Public Class icitems
             ' or <= 0" filters used by the search and the report.
             mQuery = mQuery & "iscancel=0,cancuser='',cancdate=null,"
             mQuery = mQuery & "updtuser='" & sUserId & "',"
-            mQuery = mQuery & "updtdate='" & Format(Now, "yyyy/MM/dd hh:mm") & "' "
+            mQuery = mQuery & "updtdate='" & Format(Now, "yyyy/MM/dd HH:mm") & "' "
             mQuery = mQuery & "Where itemcode=" & Val(itemcode.Text) & " "
             mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
             If Len(Trim(mErrMessage)) > 0 Then
