@@ -326,6 +326,7 @@ Module HelpModule
             ' ShowDialog blocks until the window closes, so sHelpSele and sHelpText are read only
             ' after the user has finished.
             inpForm.ShowDialog()
+            inpForm.Dispose()
 
         End If
 

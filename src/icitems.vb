@@ -180,7 +180,7 @@ Public Class icitems
             purcprice.Text = 0
             saleprice.Text = 0
             Inactive.Checked = False
-            itempict.BackgroundImage = Nothing
+            itempict.Image = Nothing
             staxpct.Text = 0
             Inactive.Checked = False
             pkngunit.Text = "COILS"
@@ -616,8 +616,8 @@ Public Class icitems
         fne.InitialDirectory = sStartupPath & "\images"
         If fne.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             itempict.Image = System.Drawing.Image.FromFile(fne.FileName)
-            fne.Dispose()
         End If
+        fne.Dispose()
     End Sub
     ''' <summary>
     ''' Any failure while reading the clipboard or writing the file is silently ignored.
@@ -631,18 +631,22 @@ Public Class icitems
         If imgToAdd Is Nothing Then Exit Sub
         itempict.Image = imgToAdd
         cFlds = ""
-        ' The file name is the item code with spaces, hyphens, slashes and line breaks removed.
-        ' For example, "AB-12/3" becomes "AB123.jpg" in the pictures folder.
+        ' The file name is the item code with spaces, hyphens, slashes, line breaks and asterisks
+        ' removed. For example, "AB-12/3" becomes "AB123.jpg" in the pictures folder.
         cFlds = Trim(itemcode.Text)
         cFlds = Trim(Replace(cFlds, " ", ""))
         cFlds = Trim(Replace(cFlds, "-", ""))
         cFlds = Trim(Replace(cFlds, "/", ""))
         cFlds = Trim(Replace(cFlds, Chr(13) & Chr(10), ""))
+        cFlds = Trim(Replace(cFlds, "*", ""))
         ' Image.Save with only a path uses the image's own format, or PNG when that format has no
         ' encoder, so the ".jpg" name does not fix the file format.
         imgToAdd.Save(sStartupPath & "\pictures\" & cFlds & ".jpg")
-        ' The picture is reloaded from the saved file, so the box shows what was written.
-        itempict.Image = System.Drawing.Image.FromFile(sStartupPath & "\pictures\" & cFlds & ".jpg")
+        ' The picture is reloaded from the saved file, so the box shows what was written. A copy is
+        ' shown, so that the file is not kept open and a later paste can write it again.
+        Using savedPict As Image = System.Drawing.Image.FromFile(sStartupPath & "\pictures\" & cFlds & ".jpg")
+            itempict.Image = New Bitmap(savedPict)
+        End Using
     End Sub
     ''' <summary>
     ''' Deletion is allowed only in browse mode, and is refused when any row in the tagged
@@ -801,9 +805,11 @@ Public Class icitems
         SaveFileDialog1.DefaultExt = "jpg"
         SaveFileDialog1.Filter = "File Images (*.jpg;*.jpeg;) | *.jpg;*.jpeg; |PNG Images | *.png |GIF Images | *.GIF"
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            ' The picture is always written with the JPEG encoder, whatever extension is chosen in
-            ' the dialog.
-            itempict.Image.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            ' The encoder follows the chosen filter: JPEG, PNG or GIF.
+            Dim pictFormat As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Jpeg
+            If SaveFileDialog1.FilterIndex = 2 Then pictFormat = System.Drawing.Imaging.ImageFormat.Png
+            If SaveFileDialog1.FilterIndex = 3 Then pictFormat = System.Drawing.Imaging.ImageFormat.Gif
+            itempict.Image.Save(SaveFileDialog1.FileName, pictFormat)
         End If
     End Sub
     Private Sub PictClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictClear.Click
@@ -889,7 +895,7 @@ Public Class icitems
         ' The order of this select list sets the order of the report columns.
         mQuery = "select a.ItemTypeDesc,a.CateDesc,a.BrandDesc,a.ItemCode,a.ItemDesc,a.PkngUnit,a.PackSize,a.MeasUnit,"
         mQuery = mQuery & "a.CostPrice,a.SalePrice,a.MinStock,a.MaxStock,a.ReordLevel "
-        mQuery = mQuery & "from icitems a "
+        mQuery = mQuery & "from icitems" & sYearTag & " a "
         mQuery = mQuery & "where (a.iscancel is null or a.iscancel<=0) "
         mQuery = mQuery & "order by a.itemcode "
 

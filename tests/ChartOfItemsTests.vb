@@ -91,7 +91,9 @@ Public Class ChartOfItemsTests
         AddMasters()
         AddItem(9001, "ZZ Shown")
         RunWindow(Sub(window)
+                      window.itempict.Image = New Drawing.Bitmap(1, 1)
                       ShowItem(window, 9001)
+                      Assert.Null(window.itempict.Image)
                       Assert.Equal("ZZ Shown", window.itemdesc.Text)
                       Assert.Equal("10", window.packsize.Text)
                       Assert.Equal("25", window.saleprice.Text)
@@ -286,13 +288,14 @@ Public Class ChartOfItemsTests
         AddItem(9001, "ZZ Reported")
         Exec("insert into icitems (itemcode,itemdesc,iscancel) values (9002,'ZZ Not Reported',1)")
         Dim html As String = Nothing
-        RunWindow(Sub(window)
-                      html = WhileOpen(Of ShowHTMLRpt)(Sub() window.cmdPrvw.PerformClick(),
-                          Function(report)
-                              report.Close()
-                              Return CallPrivate(window, "ConvertToHtmlFile")
-                          End Function).Single()
-                  End Sub)
+        Dim preview As Action(Of icitems) = Sub(window)
+                                                html = WhileOpen(Of ShowHTMLRpt)(Sub() window.cmdPrvw.PerformClick(),
+                                                    Function(report)
+                                                        report.Close()
+                                                        Return CallPrivate(window, "ConvertToHtmlFile")
+                                                    End Function).Single()
+                                            End Sub
+        RunWindow(preview)
         Dim active As Integer = Rows("select * from icitems where iscancel is null or iscancel<=0").Rows.Count
         Assert.Contains("<h1>" & scompnameprint, html)
         Assert.Contains("<h3>Chart of Items", html)
@@ -304,6 +307,15 @@ Public Class ChartOfItemsTests
         Assert.Contains(">" & active & "</td>", html)
         Assert.Contains("ZZ Reported", html)
         Assert.DoesNotContain("ZZ Not Reported", html)
+        ' With a year tag, the report reads the tagged table that the window saves to.
+        Exec("create table icitemszz like icitems")
+        Try
+            Exec("insert into icitemszz (itemcode,itemdesc,iscancel) values (1,'ZZ Tagged',0)")
+            RunWindow(Sub(window) sYearTag = "zz", preview)
+            Assert.Contains("ZZ Tagged", html)
+        Finally
+            Exec("drop table icitemszz")
+        End Try
     End Sub
 
     <Fact>
