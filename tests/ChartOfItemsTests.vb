@@ -1,4 +1,4 @@
-''' <summary>The jobs of the Chart of Items window (J1 to J11) and the rules they rest on.</summary>
+''' <summary>The jobs of the Chart of Items window and the rules they rest on.</summary>
 Public Class ChartOfItemsTests
     Implements IDisposable
 

@@ -1,4 +1,4 @@
-''' <summary>HelpModule.HelpShow and its Find window (J12), and the lookups of ICModule (J13).</summary>
+''' <summary>HelpModule.HelpShow and its Find window, and the lookups of ICModule.</summary>
 Public Class FindWindTests
     Implements IDisposable
 
