@@ -5,14 +5,13 @@ Imports System.Text
 Imports MySql.Data.MySqlClient
 Public Class icitems
     ''' <summary>
-    ''' The mode fields hold VariantType values used as small integers: Empty is 0 and Null is 1.
-    ''' AddMode 1 means add or edit mode and 0 means browse. CurRec 1 means an existing record is
-    ''' loaded and 0 means none or a new one. Tests such as "AddMode &gt;= 1" rely on these two
-    ''' values.
+    ''' The mode fields are small integers. AddMode 1 means add or edit mode and 0 means browse.
+    ''' CurRec 1 means an existing record is loaded and 0 means none or a new one. Tests such as
+    ''' "AddMode &gt;= 1" rely on these two values.
     ''' </summary>
-    Dim ActiInit, CurRec, AddMode, misErrors As VariantType
+    Dim ActiInit, CurRec, AddMode, misErrors As Integer
     Dim mQuery As String
-    Dim MaxCode, CurrCode As VariantType
+    Dim MaxCode, CurrCode As Integer
     Dim dtFindHelpData As DataTable
     Dim mFindQuery As String
     Dim mErrMessage As String
@@ -71,9 +70,9 @@ Public Class icitems
         BindManuf()
         BindPkngUnits()
         BindMeasUnits()
-        ActiInit = VariantType.Empty
-        CurRec = VariantType.Empty
-        AddMode = VariantType.Empty
+        ActiInit = 0
+        CurRec = 0
+        AddMode = 0
         itemcode.Text = 0
         FindNow()
         RefrForm()
@@ -175,7 +174,7 @@ Public Class icitems
         ' Fields are reset in browse mode, and when adding a new item (AddMode 1 with CurRec 0).
         ' When editing an existing item (AddMode 1 with CurRec 1), this block is skipped, so the
         ' values on screen are kept.
-        If AddMode = VariantType.Empty Or (AddMode = VariantType.Null And CurRec = VariantType.Empty) Then
+        If AddMode = 0 Or (AddMode = 1 And CurRec = 0) Then
             itemdesc.Text = ""
             purcprice.Text = 0
             saleprice.Text = 0
@@ -389,7 +388,7 @@ Public Class icitems
                 itemcode.BackColor = Color.WhiteSmoke
             End If
         End If
-        If AddMode = VariantType.Empty Then
+        If AddMode = 0 Then
             Cntr.Enabled = True
         Else
             Cntr.Enabled = True
@@ -411,7 +410,7 @@ Public Class icitems
         cmdRev.Enabled = False
         cmdDel.Enabled = False
         cmdExt.Enabled = True
-        If AddMode = VariantType.Empty Then
+        If AddMode = 0 Then
             cmdNew.Enabled = AlowAdd
             cmdEdt.Enabled = AlowEdt And CurRec > 0
             cmdDel.Enabled = AlowDel And CurRec > 0
@@ -427,8 +426,8 @@ Public Class icitems
         ' Val of "**NEW**" is 0, so saving allocates the next free code. CurRec 0 with AddMode 1
         ' makes RefrForm load blank defaults.
         itemcode.Text = "**NEW**"
-        CurRec = VariantType.Empty
-        AddMode = VariantType.Null
+        CurRec = 0
+        AddMode = 1
         RefrForm()
         ActiForm()
     End Sub
@@ -437,15 +436,15 @@ Public Class icitems
     ''' values on screen stay, and itemcode stays read-only.
     ''' </summary>
     Private Sub cmdEdt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdt.Click
-        AddMode = VariantType.Null
-        CurRec = VariantType.Null
+        AddMode = 1
+        CurRec = 1
         ActiForm()
     End Sub
     Private Sub cmdsav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSav.Click
         Dim dtCodes, dtMain As DataTable
         Dim CurrCode As Double
         Dim mSuccess As Boolean
-        Dim Result As VariantType
+        Dim Result As MsgBoxResult
         ' The code boxes are what the UPDATE writes. Their TextChanged sync runs only in edit
         ' mode, so they are refreshed here from the combos' selected values. For the numeric
         ' codes, Val turns an empty selection into 0.
@@ -459,7 +458,7 @@ Public Class icitems
         If Val(packsize.Text) <= 0 Then
             packsize.Text = 1
         End If
-        misErrors = VariantType.Empty
+        misErrors = 0
         ' Each check runs only while misErrors is still 0, so only the first failing message is
         ' shown.
         If misErrors <= 0 And Len(Trim(itemdesc.Text)) <= 0 Then
@@ -583,8 +582,8 @@ Public Class icitems
             Exit Sub
         End If
         ' After a successful save the form returns to browse mode with no record loaded.
-        AddMode = VariantType.Empty
-        CurRec = VariantType.Empty
+        AddMode = 0
+        CurRec = 0
         itemcode.Text = 0
         RefrForm()
         ActiForm()
@@ -594,8 +593,8 @@ Public Class icitems
     ''' defaults.
     ''' </summary>
     Private Sub cmdrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRev.Click
-        CurRec = VariantType.Empty
-        AddMode = VariantType.Empty
+        CurRec = 0
+        AddMode = 0
         itemcode.Text = 0
         RefrForm()
         ActiForm()
@@ -655,7 +654,7 @@ Public Class icitems
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         Dim tries As Integer
         Dim Result As Object
-        If AddMode = VariantType.Empty Then
+        If AddMode = 0 Then
             tries = 0
             tries = 0
             mQuery = "itemcode=" & Val(itemcode.Text) & " "
@@ -668,7 +667,7 @@ Public Class icitems
             End If
             Result = MsgBox("Are You Sure, Delete this Item ?", MsgBoxStyle.YesNo, "Question")
             If Result = MsgBoxResult.Yes Then
-                misErrors = VariantType.Empty
+                misErrors = 0
                 mErrMessage = ""
 
                 mQuery = "delete from icitems" & sYearTag & " where itemcode=" & Val(itemcode.Text) & " "
@@ -759,8 +758,8 @@ Public Class icitems
         End If
         ' This reloads whatever code the box holds and leaves the form in browse mode.
         If Not Len(Trim(itemcode.Text)) = 0 Then
-            CurRec = VariantType.Null
-            AddMode = VariantType.Empty
+            CurRec = 1
+            AddMode = 0
             RefrForm()
             ActiForm()
         End If
@@ -851,8 +850,8 @@ Public Class icitems
             End With
         End If
         If Not Len(Trim(itemcode.Text)) = 0 Then
-            CurRec = VariantType.Null
-            AddMode = VariantType.Empty
+            CurRec = 1
+            AddMode = 0
             RefrForm()
             ActiForm()
         End If
