@@ -28,7 +28,7 @@ Public Class icitems
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Select Case CType(msg.WParam.ToInt32(), Keys)
             Case Keys.Enter
-                Dim vControl As String = Me.ActiveControl.GetType().Name.Trim().ToString().ToUpper()
+                Dim vControl As String = Me.ActiveControl.GetType().Name.Trim().ToUpper()
                 If vControl = "TextBox".ToUpper() Then
                     SendKeys.Send("{tab}")
                     Return True
@@ -1015,7 +1015,7 @@ Public Class icitems
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles purcprice.TextChanged
+    Private Sub purcprice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles purcprice.TextChanged
 
     End Sub
 
